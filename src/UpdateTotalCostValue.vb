@@ -71,6 +71,7 @@ Public Class UpdateTotalCostValue
         ' row.
         DataEntryUpdBindingSource.Filter = "UpdName = 'Update AccountSpecification'"
         StatusTextBox.Text = "Yes"
+        StatusTextBox.DataBindings("Text").WriteValue()
 
         Me.Validate()
         Me.DataEntryUpdBindingSource.EndEdit()
