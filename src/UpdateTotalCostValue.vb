@@ -84,8 +84,8 @@ Public Class UpdateTotalCostValue
     End Sub
 
     Private Sub LoadDllBtn_Click(sender As Object, e As EventArgs) Handles LoadDllBtn.Click
-        ' Any failed read jumps to L0 and skips the remaining files. The string is still built
-        ' from whatever the fields hold.
+        ' Any failed read jumps to L0, skips the remaining files and shows the error. The string
+        ' is still built from whatever the fields hold.
         On Error GoTo L0
         'This is The Portion of Procedure of Auto Data Connectivity Through Dim Statement 
         Dim IDPath As String = My.Application.Info.DirectoryPath
@@ -118,6 +118,7 @@ Public Class UpdateTotalCostValue
 
 
 L0:
+        If Err.Number <> 0 Then MsgBox(Err.Description)
 
         DTConText.Text = "Data Source=" & cmbServers.Text & ";Initial Catalog=" & cmbDatabases.Text & ";Persist Security Info=True;User ID=" & txtUserName.Text & ";Password=" & txtPassword.Text
     End Sub
