@@ -43,7 +43,7 @@ Public Class UpdateTotalCostValue
 
         LedgerHeadTblBindingSource.MoveFirst()
         Dim Y As Integer = 1
-        Do While Y < Val(cn)
+        Do While Y < cn
 
             ' Each pass makes a new command, so @LedName is added only once per command.
             cmd = con.CreateCommand
