@@ -90,31 +90,27 @@ Public Class UpdateTotalCostValue
         'This is The Portion of Procedure of Auto Data Connectivity Through Dim Statement 
         Dim IDPath As String = My.Application.Info.DirectoryPath
         Dim IDPath1 = IDPath & "\" & "ServerID.dll"
-        Dim IDPath2 = My.Computer.FileSystem.OpenTextFileReader(IDPath1)
-        Dim st = IDPath2.ReadLine()
-        txtUserName.Text = st
-        IDPath2.Close()
+        Dim IDReader = My.Computer.FileSystem.OpenTextFileReader(IDPath1)
+        txtUserName.Text = IDReader.ReadLine()
+        IDReader.Close()
 
         Dim passPath As String = My.Application.Info.DirectoryPath
         Dim passPath1 = passPath & "\" & "ServerPass.dll"
-        Dim passPath2 = My.Computer.FileSystem.OpenTextFileReader(passPath1)
-        Dim st1 = passPath2.ReadLine()
-        txtPassword.Text = st1
-        passPath2.Close()
+        Dim passReader = My.Computer.FileSystem.OpenTextFileReader(passPath1)
+        txtPassword.Text = passReader.ReadLine()
+        passReader.Close()
 
         Dim comName As String = My.Application.Info.DirectoryPath
         Dim comName1 = comName & "\" & "Company.dll"
-        Dim comName2 = My.Computer.FileSystem.OpenTextFileReader(comName1)
-        Dim comst = comName2.ReadLine()
-        cmbDatabases.Text = comst
-        comName2.Close()
+        Dim comReader = My.Computer.FileSystem.OpenTextFileReader(comName1)
+        cmbDatabases.Text = comReader.ReadLine()
+        comReader.Close()
 
         Dim serverName As String = My.Application.Info.DirectoryPath
         Dim serverName1 = serverName & "\" & "ServerName.dll"
-        Dim serverName2 = My.Computer.FileSystem.OpenTextFileReader(serverName1)
-        Dim serverst = serverName2.ReadLine()
-        cmbServers.Text = serverst
-        serverName2.Close()
+        Dim serverReader = My.Computer.FileSystem.OpenTextFileReader(serverName1)
+        cmbServers.Text = serverReader.ReadLine()
+        serverReader.Close()
 
 
 L0:
